@@ -1,0 +1,85 @@
+' The jobs of LocalTunnel, through MainForm's own handlers as InitializeComponent joins them.
+' They run under Xvfb with MONO_IOMAP=all; the tunnel tests use the stand-ins that the build put
+' into LocalTunnel/bin/Debug beside the program. Ending the program is not tested here: its
+' "End" would end the test run too.
+Public Class MainFormTests
+	Implements IDisposable
+
+	Private Shared ReadOnly installOrdner As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "LocalTunnel", "bin", "Debug")) & "\"
+	Private ReadOnly benutzerOrdner As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+	Private ReadOnly form As New LocalTunnel.MainForm()
+	Private ReadOnly meldungen As New List(Of String)
+	Private WithEvents schliesser As New Timer With {.Interval = 100, .Enabled = True}
+
+	Public Sub New()
+		Environment.SetEnvironmentVariable("USERPROFILE", benutzerOrdner)
+		form.Show()
+	End Sub
+
+	Private Function Feld(name As String) As FieldInfo
+		Return GetType(LocalTunnel.MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+	End Function
+
+	Private Function Steuerelement(name As String) As Control
+		Return form.Controls(name)
+	End Function
+
+	' Clicks "Local - Tunnel starten" with the install folder set to the built program's folder.
+	Private Sub TunnelStarten()
+		Feld("mInstalVerzeichnis").SetValue(form, installOrdner)
+		DirectCast(Steuerelement("btLocaltunnelStart"), Button).PerformClick()
+	End Sub
+
+	Private Function NgrokLaeuft(pid As String) As Boolean
+		Return Process.GetProcesses().Any(Function(p) p.Id = CInt(pid))
+	End Function
+
+	' Closes each MessageBox that the code shows, as a user would, and keeps its caption.
+	Private Sub SchliesserTick(sender As Object, e As EventArgs) Handles schliesser.Tick
+		For Each offen As Form In Application.OpenForms.Cast(Of Form).ToArray()
+			If offen IsNot form Then
+				meldungen.Add(offen.Text)
+				offen.Close()
+			End If
+		Next
+	End Sub
+
+	Public Sub Dispose() Implements IDisposable.Dispose
+		Dim pid As String = Feld("mPid").GetValue(form)
+		If pid <> "" AndAlso NgrokLaeuft(pid) Then Process.GetProcessById(CInt(pid)).Kill()
+		File.Delete(installOrdner.Replace("\", "/") & "aktuelleurl.txt")
+		schliesser.Dispose()
+		form.Dispose()
+	End Sub
+
+	<Fact>
+	Sub StartCreatesMainForm()
+		Dim anwendungsTyp As Type = GetType(LocalTunnel.MainForm).Assembly.GetType("LocalTunnel.My.MyApplication")
+		Dim anwendung As Object = Activator.CreateInstance(anwendungsTyp, True)
+		anwendungsTyp.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(anwendung, Nothing)
+		Assert.IsType(Of LocalTunnel.MainForm)(anwendungsTyp.GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(anwendung))
+	End Sub
+
+	<Fact>
+	Sub LoadCentresTheWindowAndFindsTheHelpFolder()
+		Dim bereich As Drawing.Rectangle = Screen.PrimaryScreen.WorkingArea
+		Assert.Equal(New Drawing.Point(CInt(bereich.Left + (bereich.Width - form.Width) / 2), CInt(bereich.Top + (bereich.Height - form.Height) / 2)), form.Location)
+		Dim startOrdner As String = Application.StartupPath & "\"
+		Assert.Equal(startOrdner, Feld("mInstalVerzeichnis").GetValue(form))
+		Assert.Equal(startOrdner.Substring(0, startOrdner.Length - 23) & "\Hilfe_und_Dokumentation\", Feld("mDokumentVerzeichnis").GetValue(form))
+		' For the built program, that rule leads to the help PDF that the help button opens.
+		Assert.True(File.Exists(form.Links(installOrdner, installOrdner.Length - 23) & "\Hilfe_und_Dokumentation\Zugriff auf eigene Webseiten per Internet.pdf"))
+	End Sub
+
+	<Fact>
+	Sub AUrlOrAnOddCharacterIsRefusedAsAuthtoken()
+		For Each falsch As String In {"https://1a2b3c4d.ngrok.io", "token;rm"}
+			Clipboard.SetText(falsch)
+			form.BtNeuerAuthtokenClick(Nothing, EventArgs.Empty)
+		Next
+		Assert.Equal({"NEUER Authtoken fehlt", "NEUER Authtoken fehlt"}, meldungen)
+		Assert.False(Directory.Exists(benutzerOrdner))
+		Assert.Equal("Local - Tunnel starten", Steuerelement("btLocaltunnelStart").Text)
+	End Sub
+
+End Class
