@@ -72,6 +72,62 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
+	Sub StartShowsCopiesAndSavesTheUrlAndShowsTheSavedToken()
+		Directory.CreateDirectory(Path.Combine(benutzerOrdner, ".ngrok2"))
+		File.WriteAllText(Path.Combine(benutzerOrdner, ".ngrok2", "ngrok.yml"), "authtoken: gespeichert_42" & vbLf)
+		TunnelStarten()
+		Dim url As Control = Steuerelement("llblURL")
+		Assert.Matches("^https://\w+\.ngrok\.io$", url.Text)
+		Assert.True(url.Visible)
+		Assert.Equal(url.Text, Clipboard.GetText())
+		Assert.Equal(url.Text, File.ReadAllText(installOrdner & "aktuelleurl.txt"))
+		Assert.Equal("gespeichert_42" & vbLf, Steuerelement("lblAuthtokenGespeichert").Text)
+		Assert.False(File.Exists(installOrdner & "meincurl.bat") OrElse File.Exists(installOrdner & "meinlocaltunnel.txt"))
+		Assert.Empty(meldungen)
+	End Sub
+
+	<Fact>
+	Sub AnEmptyTunnelListIsAConnectionError()
+		Using leereListe As New HttpListener()
+			leereListe.Prefixes.Add("http://localhost:4040/")
+			leereListe.Start()
+			leereListe.BeginGetContext(
+				Sub(ergebnis)
+					Dim antwort As Byte() = Encoding.UTF8.GetBytes("{""tunnels"":[],""uri"":""/api/tunnels""}" & vbLf)
+					Dim anfrage As HttpListenerContext = leereListe.EndGetContext(ergebnis)
+					anfrage.Response.OutputStream.Write(antwort, 0, antwort.Length)
+					anfrage.Response.Close()
+				End Sub, Nothing)
+			TunnelStarten()
+		End Using
+		Assert.Equal({"Verbindungsfehler"}, meldungen)
+		Assert.Equal("Local - Tunnel starten", Steuerelement("btLocaltunnelStart").Text)
+		Assert.False(Steuerelement("progressBar1").Visible OrElse Steuerelement("llblURL").Visible)
+		Assert.False(NgrokLaeuft(Feld("mPid").GetValue(form)))
+	End Sub
+
+	<Fact>
+	Sub CopyPutsTheUrlIntoTheClipboardAgain()
+		TunnelStarten()
+		Clipboard.SetText("etwas anderes")
+		DirectCast(Steuerelement("btCopyClipboard"), Button).PerformClick()
+		Assert.Equal(Steuerelement("llblURL").Text, Clipboard.GetText())
+	End Sub
+
+	<Fact>
+	Sub ANewAuthtokenIsSavedAndTheTunnelRestarts()
+		TunnelStarten()
+		Dim alterPid As String = Feld("mPid").GetValue(form)
+		Clipboard.SetText("neuer_Token-7")
+		DirectCast(Steuerelement("btNeuerAuthtoken"), Button).PerformClick()
+		Assert.Equal("authtoken: neuer_Token-7" & vbLf, File.ReadAllText(Path.Combine(benutzerOrdner, ".ngrok2", "ngrok.yml")))
+		Assert.Equal("neuer_Token-7" & vbLf, Steuerelement("lblAuthtokenGespeichert").Text)
+		Assert.Matches("^https://\w+\.ngrok\.io$", Clipboard.GetText())
+		Assert.False(NgrokLaeuft(alterPid))
+		Assert.True(NgrokLaeuft(Feld("mPid").GetValue(form)))
+	End Sub
+
+	<Fact>
 	Sub AUrlOrAnOddCharacterIsRefusedAsAuthtoken()
 		For Each falsch As String In {"https://1a2b3c4d.ngrok.io", "token;rm"}
 			Clipboard.SetText(falsch)
