@@ -47,7 +47,7 @@ Public Class MainFormTests
 	Public Sub Dispose() Implements IDisposable.Dispose
 		Dim pid As String = Feld("mPid").GetValue(form)
 		If pid <> "" AndAlso NgrokLaeuft(pid) Then Process.GetProcessById(CInt(pid)).Kill()
-		File.Delete(installOrdner.Replace("\", "/") & "aktuelleurl.txt")
+		File.Delete(installOrdner & "aktuelleurl.txt")
 		schliesser.Dispose()
 		form.Dispose()
 	End Sub
