@@ -130,7 +130,7 @@ Public Partial Class MainForm
 			btLocaltunnelStart.ForeColor = Color.Black
 			progressBar1.Visible = false
 			
-			Shell("taskkill /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
+			Shell("taskkill /f /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
 		Else
 			mPosAnfang = mText.IndexOf ("https://")
 			mText = mText.Substring (mPosAnfang,mText.Length - mPosANfang)
@@ -203,7 +203,7 @@ Public Partial Class MainForm
 	Sub BtEndeClick(sender As Object, e As EventArgs)
 
 		Try 
-			Shell ("taskkill /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
+			Shell ("taskkill /f /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
   		Catch ex As Exception
   	
   		End Try
@@ -220,7 +220,7 @@ Public Partial Class MainForm
 	Sub MainFormFormClosing(sender As Object, e As FormClosingEventArgs)
 
 		Try 
-			Shell ("taskkill /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
+			Shell ("taskkill /f /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
   		Catch ex As Exception
   	
   		End Try
@@ -274,7 +274,7 @@ Public Partial Class MainForm
 		
 		' Ends the running tunnel before LocalTunnelStarten starts ngrok again with the new token.
 		Try 
-			Shell ("taskkill /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
+			Shell ("taskkill /f /pid " & mPid,AppWinStyle.MinimizedFocus,False,-1)
   		Catch ex As Exception
   	
   		End Try
