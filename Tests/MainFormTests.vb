@@ -87,7 +87,12 @@ Public Class MainFormTests
 	End Sub
 
 	<Fact>
-	Sub AnEmptyTunnelListIsAConnectionError()
+	Sub NoReplyOrAnEmptyTunnelListIsAConnectionError()
+		' ngrok's local API not yet reachable: the port is taken but nothing listens, curl writes nothing.
+		Using belegt As New Sockets.Socket(Sockets.AddressFamily.InterNetwork, Sockets.SocketType.Stream, Sockets.ProtocolType.Tcp) With {.ExclusiveAddressUse = True}
+			belegt.Bind(New IPEndPoint(IPAddress.Loopback, 4040))
+			TunnelStarten()
+		End Using
 		Using leereListe As New HttpListener()
 			leereListe.Prefixes.Add("http://localhost:4040/")
 			leereListe.Start()
@@ -100,7 +105,7 @@ Public Class MainFormTests
 				End Sub, Nothing)
 			TunnelStarten()
 		End Using
-		Assert.Equal({"Verbindungsfehler"}, meldungen)
+		Assert.Equal({"Verbindungsfehler", "Verbindungsfehler"}, meldungen)
 		Assert.Equal("Local - Tunnel starten", Steuerelement("btLocaltunnelStart").Text)
 		Assert.False(Steuerelement("progressBar1").Visible OrElse Steuerelement("llblURL").Visible)
 		Assert.False(NgrokLaeuft(Feld("mPid").GetValue(form)))
