@@ -80,8 +80,9 @@ Public Partial Class MainForm
 		progressBar1.value += 2
 
 		' Shell starts the program directly, so "> file" redirection needs a command interpreter.
-		' The command is therefore written to a batch file and run from there.
-		mText = (mInstalVerzeichnis & "curl.exe http://localhost:4040/api/tunnels > " & mInstalVerzeichnis & "meinlocaltunnel.txt")
+		' The command is therefore written to a batch file and run from there. The paths are quoted,
+		' since the install folder may hold a space.
+		mText = (Chr(34) & mInstalVerzeichnis & "curl.exe" & Chr(34) & " http://localhost:4040/api/tunnels > " & Chr(34) & mInstalVerzeichnis & "meinlocaltunnel.txt" & Chr(34))
 		
 		System.IO.File.WriteAllText (mInstalVerzeichnis & "meincurl.bat",mText)
 		
@@ -89,7 +90,7 @@ Public Partial Class MainForm
 
 		progressBar1.value += 1
 
-		Shell (mInstalVerzeichnis & "meincurl.bat",AppWinStyle.MinimizedFocus,False,-1)
+		Shell (Chr(34) & mInstalVerzeichnis & "meincurl.bat" & Chr(34),AppWinStyle.MinimizedFocus,False,-1)
 		
 		Thread.sleep (2000)
 		

@@ -1,12 +1,13 @@
 ' The jobs of LocalTunnel, through MainForm's own handlers as InitializeComponent joins them.
-' They run under Xvfb with MONO_IOMAP=all; the tunnel tests use the stand-ins that the build put
-' into LocalTunnel/bin/Debug beside the program. Ending the program is not tested here: its
-' "End" would end the test run too.
+' They run under Xvfb with MONO_IOMAP=all; the tunnel tests use copies of the stand-ins that the
+' build put into LocalTunnel/bin/Debug, in a folder whose name holds a space. Ending the program is
+' not tested here: its "End" would end the test run too.
 Public Class MainFormTests
 	Implements IDisposable
 
 	Private Shared ReadOnly installOrdner As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "LocalTunnel", "bin", "Debug")) & "\"
 	Private ReadOnly benutzerOrdner As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+	Private ReadOnly tunnelOrdner As String = Path.Combine(benutzerOrdner, "Local Tunnel") & "\"
 	Private ReadOnly form As New LocalTunnel.MainForm()
 	Private ReadOnly meldungen As New List(Of String)
 	Private WithEvents schliesser As New Timer With {.Interval = 100, .Enabled = True}
@@ -24,9 +25,13 @@ Public Class MainFormTests
 		Return form.Controls(name)
 	End Function
 
-	' Clicks "Local - Tunnel starten" with the install folder set to the built program's folder.
+	' Clicks "Local - Tunnel starten" with the install folder set to tunnelOrdner.
 	Private Sub TunnelStarten()
-		Feld("mInstalVerzeichnis").SetValue(form, installOrdner)
+		Directory.CreateDirectory(tunnelOrdner)
+		For Each programm As String In {"ngrok.exe", "curl.exe"}
+			File.Copy(installOrdner & programm, tunnelOrdner & programm, True)
+		Next
+		Feld("mInstalVerzeichnis").SetValue(form, tunnelOrdner)
 		DirectCast(Steuerelement("btLocaltunnelStart"), Button).PerformClick()
 	End Sub
 
@@ -47,7 +52,7 @@ Public Class MainFormTests
 	Public Sub Dispose() Implements IDisposable.Dispose
 		Dim pid As String = Feld("mPid").GetValue(form)
 		If pid <> "" AndAlso NgrokLaeuft(pid) Then Process.GetProcessById(CInt(pid)).Kill()
-		File.Delete(installOrdner & "aktuelleurl.txt")
+		If Directory.Exists(benutzerOrdner) Then Directory.Delete(benutzerOrdner, True)
 		schliesser.Dispose()
 		form.Dispose()
 	End Sub
@@ -80,9 +85,9 @@ Public Class MainFormTests
 		Assert.Matches("^https://\w+\.ngrok\.io$", url.Text)
 		Assert.True(url.Visible)
 		Assert.Equal(url.Text, Clipboard.GetText())
-		Assert.Equal(url.Text, File.ReadAllText(installOrdner & "aktuelleurl.txt"))
+		Assert.Equal(url.Text, File.ReadAllText(tunnelOrdner & "aktuelleurl.txt"))
 		Assert.Equal("gespeichert_42" & vbLf, Steuerelement("lblAuthtokenGespeichert").Text)
-		Assert.False(File.Exists(installOrdner & "meincurl.bat") OrElse File.Exists(installOrdner & "meinlocaltunnel.txt"))
+		Assert.False(File.Exists(tunnelOrdner & "meincurl.bat") OrElse File.Exists(tunnelOrdner & "meinlocaltunnel.txt"))
 		Assert.Empty(meldungen)
 	End Sub
 

@@ -17,8 +17,9 @@ Module WindowsShell
 			End If
 			Return 0
 		End If
-		If PathName.EndsWith(".bat", StringComparison.OrdinalIgnoreCase) Then
-			Dim befehl As String = IO.File.ReadAllText(PathName.Replace("\", "/")).Replace("\", "/")
+		Dim datei As String = PathName.Trim(""""c)
+		If datei.EndsWith(".bat", StringComparison.OrdinalIgnoreCase) Then
+			Dim befehl As String = IO.File.ReadAllText(datei.Replace("\", "/")).Replace("\", "/")
 			Return Process.Start("/bin/sh", "-c """ & befehl.Replace("""", "\""") & """").Id
 		End If
 		Return Interaction.Shell(PathName, Style, Wait, Timeout)
