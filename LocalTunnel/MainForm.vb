@@ -196,7 +196,7 @@ Public Partial Class MainForm
 			mInstalVerzeichnis = mAppPath & "\"
 		End If
 		
-		mDokumentVerzeichnis = Links(mInstalVerzeichnis,mInstalVerzeichnis.Length - 23)  & "\Hilfe_und_Dokumentation\"
+		mDokumentVerzeichnis = Links(mInstalVerzeichnis,Math.Max(mInstalVerzeichnis.Length - 23, 0))  & "\Hilfe_und_Dokumentation\"
 		
 		
 	End Sub
