@@ -82,7 +82,7 @@ Public Partial Class MainForm
 		' Shell starts the program directly, so "> file" redirection needs a command interpreter.
 		' The command is therefore written to a batch file and run from there. The paths are quoted,
 		' since the install folder may hold a space.
-		mText = (Chr(34) & mInstalVerzeichnis & "curl.exe" & Chr(34) & " http://localhost:4040/api/tunnels > " & Chr(34) & mInstalVerzeichnis & "meinlocaltunnel.txt" & Chr(34))
+		mText = (ControlChars.Quote & mInstalVerzeichnis & "curl.exe" & ControlChars.Quote & " http://localhost:4040/api/tunnels > " & ControlChars.Quote & mInstalVerzeichnis & "meinlocaltunnel.txt" & ControlChars.Quote)
 		
 		System.IO.File.WriteAllText (mInstalVerzeichnis & "meincurl.bat",mText)
 		
@@ -90,7 +90,7 @@ Public Partial Class MainForm
 
 		progressBar1.value += 1
 
-		Shell (Chr(34) & mInstalVerzeichnis & "meincurl.bat" & Chr(34),AppWinStyle.MinimizedFocus,False,-1)
+		Shell (ControlChars.Quote & mInstalVerzeichnis & "meincurl.bat" & ControlChars.Quote,AppWinStyle.MinimizedFocus,False,-1)
 		
 		Thread.sleep (2000)
 		
