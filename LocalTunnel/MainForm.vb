@@ -158,8 +158,7 @@ Public Partial Class MainForm
 			
 			progressBar1.Visible = false 
 			
-			mText = mUrl
-			System.IO.File.WriteAllText (mInstalVerzeichnis & "aktuelleurl.txt",mText)
+			System.IO.File.WriteAllText (mInstalVerzeichnis & "aktuelleurl.txt",mUrl)
 			
 			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 			
