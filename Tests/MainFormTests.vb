@@ -1,4 +1,4 @@
-' The jobs of LocalTunnel, through MainForm's own handlers as InitializeComponent joins them.
+' What LocalTunnel's window does, through MainForm's own handlers as InitializeComponent wires them.
 ' They run under Xvfb with MONO_IOMAP=all; the tunnel tests use copies of the stand-ins that the
 ' build put into LocalTunnel/bin/Debug, in a folder whose name holds a space. Ending the program is
 ' not tested here: its "End" would end the test run too.
