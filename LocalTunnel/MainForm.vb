@@ -125,7 +125,7 @@ Public Partial Class MainForm
 		
 		progressBar1.value += 1
 		
-		If mText.Length = 36 OrElse mText.IndexOf ("https://") = -1 Then
+		If mText.IndexOf ("https://") = -1 Then
 			MessageBox.Show ("Es konnte keine Verbindung zum Tunnelserver hergestellt werden!",  "Verbindungsfehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
 			btLocaltunnelStart.Text = "Local - Tunnel starten"
 			btLocaltunnelStart.ForeColor = Color.Black
